@@ -22,6 +22,11 @@ Namespace Cynenia.CustomControl
             ''' テキスト入力モード
             ''' </summary>
             Text = 1
+
+            ''' <summary>
+            ''' SBCS入力モード
+            ''' </summary>
+            SBCS = 2
         End Enum
 
 #Region "メンバー変数"
