@@ -129,6 +129,22 @@ Public Class ByteTextBoxTests
     End Sub
 
     <Fact>
+    Public Sub ADialogClosedAfterShowDialogShowsAgainAndKeepsItsRules()
+        Dim b As New Box With {.InputType = clsByteTextBox.enmInputType.Number}
+        Using f As New Host, t As New Timer With {.Interval = 100}
+            f.Controls.Add(b)
+            AddHandler t.Tick, Sub()
+                                   b.Type("a1")
+                                   f.DialogResult = DialogResult.OK
+                               End Sub
+            t.Start()
+            f.ShowDialog()
+            f.ShowDialog()
+            Assert.Equal("11", b.Text)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EnterMovesOnCtrlASelectsAllAndTypedLineBreaksAreStripped()
         Dim a As New Box With {.EnterKeyNextControlFocus = True}
         Dim b As New Box

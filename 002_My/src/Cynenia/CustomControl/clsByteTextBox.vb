@@ -62,8 +62,8 @@ Namespace Cynenia.CustomControl
 
         Protected Overrides Sub InitLayout()
             MyBase.InitLayout()
-            ' FindForm returns Nothing when the box is not yet on a form, and then no form events
-            ' are ever handled.
+            ' FindForm returns Nothing when the box is not yet on a form. OnEnter then looks the
+            ' form up again.
             L_eveFORM_ACTIVE = New System.Windows.Forms.Form
             L_eveFORM_ACTIVE = Me.FindForm()
         End Sub
@@ -429,7 +429,7 @@ Namespace Cynenia.CustomControl
         End Property
 
 
-        Protected Overridable Overloads Sub Dispose(ByVal Disposing As Boolean)
+        Protected Overloads Overrides Sub Dispose(ByVal Disposing As Boolean)
 
             On Error Resume Next
 
@@ -517,6 +517,7 @@ Namespace Cynenia.CustomControl
             pFocused = True
 
             'Formのイベントを制御する
+            If L_eveFORM_ACTIVE Is Nothing Then L_eveFORM_ACTIVE = Me.FindForm()
             If L_eveFORM_ACTIVE IsNot Nothing Then
 
                 ' Removed before being added, so entering the box again never attaches the form
@@ -823,8 +824,11 @@ Namespace Cynenia.CustomControl
 
             On Error Resume Next
 
-            ' After the form closes, every handler except EnabledChanged is detached. From then on
-            ' the byte limit, colours and key handling no longer apply.
+            ' A dialog closed after ShowDialog can be shown again, so its box keeps its handlers.
+            If CType(sender, Form).Modal Then Exit Sub
+
+            ' After any other form closes, every handler except EnabledChanged is detached. The
+            ' form disposes itself.
             RemoveHandler Me.TextChanged, AddressOf Me.OnTextChanged
             RemoveHandler Me.Enter, AddressOf Me.OnEnter
             RemoveHandler Me.GotFocus, AddressOf Me.OnGotFocus
@@ -837,7 +841,6 @@ Namespace Cynenia.CustomControl
             RemoveHandler L_eveFORM_ACTIVE.Activated, AddressOf ParentForm_Activated
             RemoveHandler L_eveFORM_ACTIVE.Deactivate, AddressOf ParentForm_Deactivate
 
-            L_eveFORM_ACTIVE.Dispose()
             Me.components.Dispose()
             On Error GoTo 0
 
@@ -861,7 +864,14 @@ Namespace Cynenia.CustomControl
 
                 ' WM_COPY and WM_PASTE never reach the base control. Copy and paste happen only
                 ' through OnCopy and OnPaste, which is what lets TextCopyEnabled and
-                ' TextPasteEnabled block them.
+                ' TextPasteEnabled block them. TextCopyEnabled blocks WM_CUT as well.
+                Case &H300 ' WM_CUT
+
+                    If pTextCopyEnabled = False Then
+                        On Error GoTo 0
+                        Exit Sub
+                    End If
+
                 Case &H301 ' WM_COPY
 
                     OnCopy(New EventArgs())
@@ -988,7 +998,12 @@ Namespace Cynenia.CustomControl
             If newMaxLength >= nextByteCount Then
                 MyBase.SelectedText = txt
             Else
-                MyBase.SelectedText = txt.Substring(0, newMaxLength)
+                ' newMaxLength counts bytes, so the characters that fit in it are counted first.
+                Dim iLen As Integer = Math.Min(txt.Length, newMaxLength)
+                Do While enc.GetByteCount(txt.Substring(0, iLen)) > newMaxLength
+                    iLen -= 1
+                Loop
+                MyBase.SelectedText = txt.Substring(0, iLen)
             End If
 
             sbTmp = Nothing
