@@ -37,7 +37,7 @@ Public Class Host
 End Class
 
 ''' <summary>
-''' The control's jobs, through clsByteTextBox boxes placed on a shown form.
+''' The control's rules, through clsByteTextBox boxes placed on a shown form.
 ''' </summary>
 Public Class ByteTextBoxTests
 

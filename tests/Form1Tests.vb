@@ -1,5 +1,5 @@
 ''' <summary>
-''' The demo program's jobs, through a Form1 that is created and shown as the program starts it.
+''' The demo program, through a Form1 that is created and shown as the program starts it.
 ''' </summary>
 Public Class Form1Tests
 

@@ -64,7 +64,6 @@ Namespace Cynenia.CustomControl
             MyBase.InitLayout()
             ' FindForm returns Nothing when the box is not yet on a form. OnEnter then looks the
             ' form up again.
-            L_eveFORM_ACTIVE = New System.Windows.Forms.Form
             L_eveFORM_ACTIVE = Me.FindForm()
         End Sub
 
@@ -376,8 +375,6 @@ Namespace Cynenia.CustomControl
                         sbValue.Replace(vbCr, String.Empty)
                         sbValue.Replace(vbLf, String.Empty)
                     End If
-
-                    Dim s As String = GetRestrictedString(sbValue.ToString, m_MaxLength_B - 1)
 
                     Dim sjisEnc As Encoding = Encoding.GetEncoding("shift-jis")
 
